@@ -49,14 +49,14 @@ Public Class Adder
                 AddCombatant(txt_Name.Text, HP, HP, Convert.ToInt32(nup_ac.Value), Convert.ToInt32(nup_fort.Value), Convert.ToInt32(nup_ref.Value), Convert.ToInt32(nup_will.Value), Convert.ToInt32(nup_spot.Value), Convert.ToInt32(nup_listen.Value), Init, chk_PC.Checked, False, 0)
             End If
             Main.refreshlist(True)
-            Dispose()
+            Close()
         Else
             MsgBox("That player/NPC is already in the fight.")
         End If
     End Sub
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 

@@ -7,13 +7,13 @@ Public Class EventAdder
             AddCombatant(txt_eventname.Text, 0, 0, 0, 0, 0, 0, 0, 0, nup_eventinit.Value, False, True, nup_duration.Value)
 
             Main.refreshlist(True)
-            Me.Dispose()
+            Me.Close()
         Else
             MsgBox("That event is already in the fight.")
         End If
     End Sub
 
     Private Sub btn_Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Cancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class
