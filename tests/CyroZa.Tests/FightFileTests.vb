@@ -1,16 +1,20 @@
+Imports System.Runtime.Serialization
+Imports System.Runtime.Serialization.Formatters.Binary
+
 Public Class FightFileTests
 
     <Fact>
-    Public Sub SaveFightThenLoadFightGivesTheFightBack()
+    Public Sub LoadFightRefusesAFileHoldingOtherTypesAndKeepsTheFight()
         Dim path As String = IO.Path.GetTempFileName()
+        Using stream As New IO.FileStream(path, IO.FileMode.Create)
+            Call New BinaryFormatter().Serialize(stream, New ArrayList From {"Kara"})
+        End Using
         Combatants = New Collection
-        AddCombatant("Goblin 1", 7, 10, 15, 1, 2, 3, 4, -1, 12)
-        SaveFight(path)
-        Combatants = New Collection
-        LoadFight(path)
+        AddCombatant("Goblin", 10, 10, 0, 0, 0, 0, 0, 0, 12)
+        Dim fight As Collection = Combatants
+        Assert.Throws(Of SerializationException)(Sub() LoadFight(path))
+        Assert.Same(fight, Combatants)
         Assert.Equal(1, Combatants.Count)
-        Assert.Equal(7, Combatants("Goblin 1").myHP)
-        Assert.Equal(-1, Combatants("Goblin 1").mylisten)
     End Sub
 
 End Class
