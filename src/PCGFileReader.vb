@@ -40,7 +40,8 @@ Public Class PCGFileReader
     End Sub
 
     ''' <summary>
-    ''' Finds the first line holding TAG:Variable at or after StartPos, up to the next line feed.
+    ''' Finds the first line holding TAG:Variable at or after StartPos, up to the next line feed or
+    ''' the end of the file.
     ''' </summary>
     Private Function GetTagData(ByVal Tag As String, _
         Optional ByVal Variable As String = "", _
@@ -79,6 +80,7 @@ Public Class PCGFileReader
 
         If TagOpenPos <> -1 Then
             TagClosePos = myPCGFile.IndexOf(TagClose, TagOpenPos)
+            If TagClosePos = -1 Then TagClosePos = myPCGFile.Length
 
             TagData = myPCGFile.Substring(TagOpenPos, TagClosePos - TagOpenPos)
 
@@ -123,7 +125,7 @@ Public Class PCGFileReader
     Public Function GetSkillRanks(ByVal Skill As String) As Integer
         If isPCGFileOpen = False Then Exit Function
 
-        Return GetTagData("skill", Skill, "ranks")
+        Return Val(GetTagData("skill", Skill, "ranks"))
     End Function
 
     Public Function GetRace()
@@ -191,8 +193,9 @@ Public Class PCGFileReader
 
         Dim DexScore As Integer = GetStatBonus("dex")
 
-        ' Dex bonus 3 in a chain shirt gives 10 + 3 + 4 = 17.
-        If DexScore > ArmourDex Then DexScore = ArmourDex
+        ' Dex bonus 3 in a chain shirt gives 10 + 3 + 4 = 17. Without a listed armour, Dex is not
+        ' capped.
+        If ACBonus > 0 And DexScore > ArmourDex Then DexScore = ArmourDex
 
         Return 10 + DexScore + ACBonus
     End Function

@@ -13,4 +13,21 @@ Public Class PCGFileReaderTests
         Assert.Equal(1, reader.GetStatBonus("wis"))
     End Sub
 
+    <Fact>
+    Public Sub WithoutArmourDexCountsInFullAndUnlistedSkillsHaveNoRanks()
+        ' Either no listed armour, or no equipment at all.
+        For Each equipment As String In {"EQUIPNAME:Longsword", ""}
+            Dim reader As New PCGFileReader(PcgFile("CHARACTERNAME:Bran", "RACE:Human", "STAT:DEX|SCORE:14", equipment))
+            Assert.Equal(12, reader.GetAC())
+            Assert.Equal(0, reader.GetSkillRanks("listen"))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ATagOnALastLineWithoutALineFeedIsRead()
+        Dim path As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, "RACE:Human" & vbLf & "SKILL:Spot|RANKS:5.0")
+        Assert.Equal(5, New PCGFileReader(path).GetSkillRanks("spot"))
+    End Sub
+
 End Class
