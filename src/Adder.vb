@@ -8,9 +8,8 @@ Public Class Adder
         Return MaxHP + Variance
     End Function
     Private Sub btn_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Add.Click
-        ' Only the typed name is checked, so numbered copies like "Goblin 1" are not compared with
-        ' names already in the fight.
-        If Not Combatants.Contains(txt_Name.Text) Then
+        ' With a count above 1, the numbered copies like "Goblin 1" are checked too.
+        If Not Combatants.Contains(txt_Name.Text) And Not (nup_count.Value > 1 AndAlso Enumerable.Range(1, Convert.ToInt32(nup_count.Value)).Any(Function(i) Combatants.Contains(txt_Name.Text & " " & i))) Then
             Dim HP As Integer = Convert.ToInt32(nup_hpmax.Value)
             Dim Init As Integer = Convert.ToInt32(nup_init.Value)
             ' A count of 0 or 1 adds one combatant under the typed name, without a number.
@@ -29,7 +28,7 @@ Public Class Adder
                     If cb_randominit.Checked Then
                         ' When randomised, nup_init is treated as a modifier and a new roll is
                         ' added to it for each copy.
-                        Init = RandomNumber(20, 1) + nup_init.Value
+                        Init = d20() + nup_init.Value
                     Else
                         Init = Convert.ToInt32(nup_init.Value)
                     End If
@@ -42,7 +41,7 @@ Public Class Adder
                     HP = Convert.ToInt32(nup_hpmax.Value)
                 End If
                 If cb_randominit.Checked Then
-                    Init = RandomNumber(20, 1) + nup_init.Value
+                    Init = d20() + nup_init.Value
                 Else
                     Init = Convert.ToInt32(nup_init.Value)
                 End If

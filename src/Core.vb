@@ -12,6 +12,9 @@ Module Core
     Public Const STATE_DEAD As String = "Dead"
     Public Const STATE_DYING As String = "Dying"
 
+    ' The lowest initiative the Adder takes; btn_Next counts down to it.
+    Public Const LOWEST_INITIATIVE As Integer = -100
+
     Public Combatants As Collection = New Collection
     Dim r As Random = New Random(DateTime.Now.Millisecond)
 
@@ -78,22 +81,22 @@ Module Core
 
     Public Sub LoadFight(ByVal path As String)
 
-        Dim myfilestream As New FileStream(path, FileMode.Open)
-        Dim mybinaryformatter As New BinaryFormatter()
-        mybinaryformatter.Binder = New FightFileBinder()
-        ' Assigned only after Deserialize returns, so a failed load leaves the current fight
-        ' unchanged.
-        Combatants = mybinaryformatter.Deserialize(myfilestream)
-        myfilestream.Close()
+        Using myfilestream As New FileStream(path, FileMode.Open)
+            Dim mybinaryformatter As New BinaryFormatter()
+            mybinaryformatter.Binder = New FightFileBinder()
+            ' Assigned only after Deserialize returns, so a failed load leaves the current fight
+            ' unchanged.
+            Combatants = mybinaryformatter.Deserialize(myfilestream)
+        End Using
     End Sub
     Public Sub ImportFight(ByVal path As String)
         Dim newCombatants As New Collection
 
-        Dim myfilestream As New FileStream(path, FileMode.Open)
-        Dim mybinaryformatter As New BinaryFormatter()
-        mybinaryformatter.Binder = New FightFileBinder()
-        newCombatants = mybinaryformatter.Deserialize(myfilestream)
-        myfilestream.Close()
+        Using myfilestream As New FileStream(path, FileMode.Open)
+            Dim mybinaryformatter As New BinaryFormatter()
+            mybinaryformatter.Binder = New FightFileBinder()
+            newCombatants = mybinaryformatter.Deserialize(myfilestream)
+        End Using
 
         Dim nofoundissues As Boolean = True
 
@@ -101,7 +104,7 @@ Module Core
         ' must not change while it is being enumerated.
         For Each newcombatant As Combatant In newCombatants
             For Each combatant As Combatant In Combatants
-                If newcombatant.myName = combatant.myName Then
+                If String.Equals(newcombatant.myName, combatant.myName, StringComparison.OrdinalIgnoreCase) Then
                     newcombatant.myName = "_remove_"
                     nofoundissues = False
                 End If

@@ -142,9 +142,8 @@ Public Class Main
         Dim searching As Boolean
         Dim countdown As Integer
         Dim currentugh As Integer
-        ' Only initiatives below the current one and at or above zero are visited, so negative
-        ' initiatives never get a turn.
-        For countdown = CurrentInitiative - 1 To 0 Step -1      ' Count down starting from one step below the value already stored in CurrentInitiative
+        ' Only initiatives below the current one and at or above LOWEST_INITIATIVE are visited.
+        For countdown = CurrentInitiative - 1 To LOWEST_INITIATIVE Step -1      ' Count down starting from one step below the value already stored in CurrentInitiative
             For Each cur In lst_Combatants.Items                        ' For every combatant listed
                 currentugh = CInt(cur.SubItems(1).Text)                         ' Get that combatant's initiative
                 ' Rows with any state set, such as "Dead", are skipped and never take a turn.
@@ -180,7 +179,7 @@ Public Class Main
 
             lbl_Round.Text = Rounds
             For Each cur In lst_Combatants.Items
-                If cur.SubItems(1).Text = CurrentInitiative Then
+                If cur.SubItems(1).Text = CurrentInitiative And Combatants(cur.Text).myState = "" Then
                     cur.BackColor = Color.LightBlue
                     'Check for expired events and reduce by a round if they are not
                     If Combatants(cur.Text).isEvent = True Then
@@ -201,9 +200,9 @@ Public Class Main
     Private Sub btn_Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Start.Click
         Dim person As New Combatant
         lst_Combatants.Sort()
+        ' Cleared first, so a value left from an earlier fight can't exceed every combatant's.
+        CurrentInitiative = LOWEST_INITIATIVE
         For Each person In Combatants
-            ' CurrentInitiative is not cleared first, so the start value is the larger of it and
-            ' the best combatant initiative.
             If person.myInitiative > CurrentInitiative Then CurrentInitiative = person.myInitiative
         Next
 
@@ -222,7 +221,7 @@ Public Class Main
         ' Highlight highest initiative
 
         For Each cur In lst_Combatants.Items
-            If cur.SubItems(1).Text = CurrentInitiative Then cur.BackColor = Color.LightBlue
+            If cur.SubItems(1).Text = CurrentInitiative And Combatants(cur.Text).myState = "" Then cur.BackColor = Color.LightBlue
         Next
     End Sub
     Private Sub btn_Kill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Kill.Click
@@ -283,9 +282,9 @@ Public Class Main
                 LoadFight(ofd.FileName)
                 refreshlist()
                 Me.Rounds = 1
-                ' With CurrentInitiative at 0 the countdown in btn_Next is empty, so the next
-                ' click wraps to HighestInitiative.
-                Me.CurrentInitiative = 0
+                ' With CurrentInitiative at LOWEST_INITIATIVE the countdown in btn_Next is empty, so
+                ' the next click wraps to HighestInitiative.
+                Me.CurrentInitiative = LOWEST_INITIATIVE
             Case Windows.Forms.DialogResult.Cancel
         End Select
         lst_Combatants.Focus()

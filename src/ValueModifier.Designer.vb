@@ -53,6 +53,7 @@ Partial Class ValueModifier
         'nup_value
         '
         Me.nup_value.Location = New System.Drawing.Point(8, 40)
+        Me.nup_value.Maximum = New Decimal(New Integer() {9999, 0, 0, 0})
         Me.nup_value.Name = "nup_value"
         Me.nup_value.Size = New System.Drawing.Size(168, 21)
         Me.nup_value.TabIndex = 1

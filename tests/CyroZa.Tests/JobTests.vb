@@ -46,6 +46,16 @@ Public Class JobTests
         Assert.Contains("That player/NPC is already in the fight.", message)
         Assert.Equal(1, Combatants.Count)
         Assert.Equal(20, Combatants("Kara").myMaxHP)
+        message = ""
+        Run(Sub(main)
+                AddThroughAdder(main, "Goblin", 10, 12, Sub(a) a.nup_count.Value = 2)
+                AddThroughAdder(main, "Goblin", 5, 3, Sub(a)
+                                                          a.nup_count.Value = 3
+                                                          WhenMessage(Sub(text) message = text)
+                                                      End Sub)
+            End Sub)
+        Assert.Contains("That player/NPC is already in the fight.", message)
+        Assert.Equal(2, Combatants.Count)
     End Sub
 
     <Fact>
@@ -160,9 +170,16 @@ Public Class JobTests
                                             End Sub)
                 main.btn_Damage.PerformClick()
                 Assert.Equal("7", Row(main, "Kara").SubItems(2).Text)
+                Row(main, "Kara").Selected = True
+                WhenShown(Of ValueModifier)(Sub(v)
+                                                v.nup_value.Value = 150
+                                                v.btn_Add.PerformClick()
+                                            End Sub)
+                main.btn_Damage.PerformClick()
+                Assert.Equal("150", Row(main, "Kara").SubItems(2).Text)
                 Assert.True(main.Enabled)
             End Sub)
-        Assert.Equal(7, Combatants("Kara").myHP)
+        Assert.Equal(150, Combatants("Kara").myHP)
     End Sub
 
     <Fact>
@@ -205,13 +222,15 @@ Public Class JobTests
         Combatants = New Collection
         AddCombatant("Kara", 1, 1, 0, 0, 0, 0, 0, 0, 5, True)
         AddCombatant("Goblin", 10, 10, 0, 0, 0, 0, 0, 0, 12)
+        AddCombatant("wolf", 10, 10, 0, 0, 0, 0, 0, 0, 8)
         SaveFight(path)
         Run(Sub(main)
                 AddCombatant("Kara", 20, 20, 0, 0, 0, 0, 0, 0, 18, True)
+                AddCombatant("Wolf", 10, 10, 0, 0, 0, 0, 0, 0, 9)
                 WhenFileDialog(path)
                 WhenMessage(Sub(text) message = text)
                 main.btn_Import.PerformClick()
-                Assert.Equal({"Kara", "Goblin"}, Names(main.lst_Combatants))
+                Assert.Equal({"Kara", "Goblin", "Wolf"}, Names(main.lst_Combatants))
             End Sub)
         Assert.Contains("Some combatants in the imported fight had identical names", message)
         Assert.Equal(20, Combatants("Kara").myHP)

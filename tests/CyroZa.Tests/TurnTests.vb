@@ -19,6 +19,16 @@ Public Class TurnTests
                 main.btn_Next.PerformClick()
                 Assert.Equal({"Kara"}, Highlighted(main))
                 Assert.Equal("2", main.lbl_Round.Text)
+                ' A dead leader is not highlighted when the round wraps or starts again.
+                Row(main, "Kara").Selected = True
+                main.btn_Kill.PerformClick()
+                main.btn_Next.PerformClick()
+                main.btn_Next.PerformClick()
+                main.btn_Next.PerformClick()
+                Assert.Equal("3", main.lbl_Round.Text)
+                Assert.Empty(Highlighted(main))
+                main.btn_Start.PerformClick()
+                Assert.Empty(Highlighted(main))
             End Sub)
     End Sub
 
