@@ -171,10 +171,7 @@ Public Class JobTests
                 main.btn_Damage.PerformClick()
                 Assert.Equal("7", Row(main, "Kara").SubItems(2).Text)
                 Row(main, "Kara").Selected = True
-                WhenShown(Of ValueModifier)(Sub(v)
-                                                v.nup_value.Value = 150
-                                                v.btn_Add.PerformClick()
-                                            End Sub)
+                Answer(150, Sub(v) v.btn_Add.PerformClick())
                 main.btn_Damage.PerformClick()
                 Assert.Equal("150", Row(main, "Kara").SubItems(2).Text)
                 Assert.True(main.Enabled)

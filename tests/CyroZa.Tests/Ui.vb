@@ -116,6 +116,14 @@ Friend Module Ui
         main.btn_Add.PerformClick()
     End Sub
 
+    ''' <summary>Once the ValueModifier is shown, puts value in its box and hands it to accept.</summary>
+    Friend Sub Answer(value As Integer, accept As Action(Of ValueModifier))
+        WhenShown(Of ValueModifier)(Sub(v)
+                                        v.nup_value.Value = value
+                                        accept(v)
+                                    End Sub)
+    End Sub
+
     Friend Function Names(list As ListView) As String()
         Return list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
     End Function

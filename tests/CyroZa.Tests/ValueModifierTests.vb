@@ -1,12 +1,5 @@
 Public Class ValueModifierTests
 
-    Private Shared Sub Answer(value As Integer, accept As Action(Of ValueModifier))
-        WhenShown(Of ValueModifier)(Sub(v)
-                                        v.nup_value.Value = value
-                                        accept(v)
-                                    End Sub)
-    End Sub
-
     ''' <summary>Presses Enter in the box, as a person typing there does.</summary>
     Private Shared Sub PressEnter(box As NumericUpDown)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Enter)})
