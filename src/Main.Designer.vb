@@ -66,7 +66,7 @@ Partial Class Main
         Me.Label1 = New System.Windows.Forms.Label
         Me.cb_CheckType = New System.Windows.Forms.ComboBox
         Me.cb_DC = New System.Windows.Forms.ComboBox
-        Me.Label_100 = New System.Windows.Forms.Label
+        Me.lbl_Characters = New System.Windows.Forms.Label
         Me.lst_Characters = New System.Windows.Forms.ListView
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.Bonuses = New System.Windows.Forms.ColumnHeader
@@ -399,7 +399,7 @@ Partial Class Main
         'TabPage2
         '
         Me.TabPage2.Controls.Add(Me.GroupBox4)
-        Me.TabPage2.Controls.Add(Me.Label_100)
+        Me.TabPage2.Controls.Add(Me.lbl_Characters)
         Me.TabPage2.Controls.Add(Me.lst_Characters)
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
@@ -497,14 +497,14 @@ Partial Class Main
         Me.cb_DC.Size = New System.Drawing.Size(80, 19)
         Me.cb_DC.TabIndex = 4
         '
-        'Label_100
+        'lbl_Characters
         '
-        Me.Label_100.AutoSize = True
-        Me.Label_100.Location = New System.Drawing.Point(8, 88)
-        Me.Label_100.Name = "Label_100"
-        Me.Label_100.Size = New System.Drawing.Size(60, 13)
-        Me.Label_100.TabIndex = 3
-        Me.Label_100.Text = "Characters"
+        Me.lbl_Characters.AutoSize = True
+        Me.lbl_Characters.Location = New System.Drawing.Point(8, 88)
+        Me.lbl_Characters.Name = "lbl_Characters"
+        Me.lbl_Characters.Size = New System.Drawing.Size(60, 13)
+        Me.lbl_Characters.TabIndex = 3
+        Me.lbl_Characters.Text = "Characters"
         '
         'lst_Characters
         '
@@ -613,7 +613,7 @@ Partial Class Main
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents cb_DC As System.Windows.Forms.ComboBox
-    Friend WithEvents Label_100 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Characters As System.Windows.Forms.Label
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -141,13 +141,13 @@ Public Class Main
         Next
         Dim searching As Boolean
         Dim countdown As Integer
-        Dim currentugh As Integer
+        Dim rowinitiative As Integer
         ' Only initiatives below the current one and at or above LOWEST_INITIATIVE are visited.
         For countdown = CurrentInitiative - 1 To LOWEST_INITIATIVE Step -1      ' Count down starting from one step below the value already stored in CurrentInitiative
             For Each cur In lst_Combatants.Items                        ' For every combatant listed
-                currentugh = CInt(cur.SubItems(1).Text)                         ' Get that combatant's initiative
+                rowinitiative = CInt(cur.SubItems(1).Text)                         ' Get that combatant's initiative
                 ' Rows with any state set, such as "Dead", are skipped and never take a turn.
-                If currentugh = countdown And Combatants(cur.Text).myState = "" Then                ' And see if it's equal to the currently being examined previous initiative value (The indentation is getting ridiculous.)
+                If rowinitiative = countdown And Combatants(cur.Text).myState = "" Then                ' And see if it's equal to the currently being examined previous initiative value (The indentation is getting ridiculous.)
                     If Combatants(cur.Text).isEvent = True Then                     ' Also see if it's an event...
                         ' An event with duration 2 shows 1, then 0, on its next two turns and is
                         ' removed on the third.
