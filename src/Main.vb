@@ -56,7 +56,7 @@ Public Class Main
             End If
 
             ' Checked after the PC/NPC colour so grey overrides it.
-            If cur.myState = "Dead" Then
+            If cur.myState = STATE_DEAD Then
                 newlvi.ForeColor = Color.Gray
                 newlvi.Font = strike.Font
             End If
@@ -115,7 +115,7 @@ Public Class Main
 #Region "Event methods"
     Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.Text = "CyroZa v0.5b"               ' Change text on window
+        Me.Text = nameApplication & " v" & versionApplication               ' Change text on window
 
         lst_Combatants.ListViewItemSorter = lvwColumnSorter     ' Attach the sorter to the ListView
         lst_Characters.ListViewItemSorter = Nothing
@@ -147,7 +147,7 @@ Public Class Main
             For Each cur In lst_Combatants.Items                        ' For every combatant listed
                 rowinitiative = CInt(cur.SubItems(1).Text)                         ' Get that combatant's initiative
                 ' Rows with any state set, such as "Dead", are skipped and never take a turn.
-                If rowinitiative = countdown And Combatants(cur.Text).myState = "" Then                ' And see if it's equal to the currently being examined previous initiative value (The indentation is getting ridiculous.)
+                If rowinitiative = countdown And Combatants(cur.Text).myState = STATE_OK Then                ' And see if it's equal to the currently being examined previous initiative value (The indentation is getting ridiculous.)
                     If Combatants(cur.Text).isEvent = True Then                     ' Also see if it's an event...
                         ' An event with duration 2 shows 1, then 0, on its next two turns and is
                         ' removed on the third.
@@ -179,7 +179,7 @@ Public Class Main
 
             lbl_Round.Text = Rounds
             For Each cur In lst_Combatants.Items
-                If cur.SubItems(1).Text = CurrentInitiative And Combatants(cur.Text).myState = "" Then
+                If cur.SubItems(1).Text = CurrentInitiative And Combatants(cur.Text).myState = STATE_OK Then
                     cur.BackColor = Color.LightBlue
                     'Check for expired events and reduce by a round if they are not
                     If Combatants(cur.Text).isEvent = True Then
@@ -221,7 +221,7 @@ Public Class Main
         ' Highlight highest initiative
 
         For Each cur In lst_Combatants.Items
-            If cur.SubItems(1).Text = CurrentInitiative And Combatants(cur.Text).myState = "" Then cur.BackColor = Color.LightBlue
+            If cur.SubItems(1).Text = CurrentInitiative And Combatants(cur.Text).myState = STATE_OK Then cur.BackColor = Color.LightBlue
         Next
     End Sub
     Private Sub btn_Kill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Kill.Click
@@ -231,7 +231,7 @@ Public Class Main
                 If cur.ForeColor <> Color.Black Then
                     cur.ForeColor = Color.Gray
                     cur.Font = strike.Font
-                    Combatants(cur.Text).myState = "Dead"
+                    Combatants(cur.Text).myState = STATE_DEAD
                 End If
             Next
         End If
@@ -319,7 +319,7 @@ Public Class Main
                     cur.ForeColor = Color.Red
                 End If
                 cur.Font = nostrike.Font
-                Combatants(cur.Text).myState = ""
+                Combatants(cur.Text).myState = STATE_OK
             Next
         End If
         lst_Combatants.Focus()
@@ -332,7 +332,7 @@ Public Class Main
         For Each cur In Combatants
             lvi = New ListViewItem(cur.myName)
             ' Dead combatants and events get no row.
-            If cur.myState <> "Dead" And cur.isEvent = False Then
+            If cur.myState <> STATE_DEAD And cur.isEvent = False Then
                 ' Produces text like "Spot: +3, Listen: -1"; DoCheck parses exactly this form, so
                 ' keep both in step.
                 Dim spotstr As String = "+" + CStr(cur.myspot)
