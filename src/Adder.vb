@@ -9,43 +9,43 @@ Public Class Adder
     End Function
     Private Sub btn_Add_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Add.Click
         ' With a count above 1, the numbered copies like "Goblin 1" are checked too.
-        If Not Combatants.Contains(txt_Name.Text) And Not (nup_count.Value > 1 AndAlso Enumerable.Range(1, Convert.ToInt32(nup_count.Value)).Any(Function(i) Combatants.Contains(txt_Name.Text & " " & i))) Then
-            Dim HP As Integer = Convert.ToInt32(nup_hpmax.Value)
-            Dim Init As Integer = Convert.ToInt32(nup_init.Value)
+        If Not Combatants.Contains(txt_Name.Text) And Not (nup_count.Value > 1 AndAlso Enumerable.Range(1, nup_count.Value).Any(Function(i) Combatants.Contains(txt_Name.Text & " " & i))) Then
+            Dim HP As Integer = nup_hpmax.Value
+            Dim Init As Integer = nup_init.Value
             ' A count of 0 or 1 adds one combatant under the typed name, without a number.
             If nup_count.Value > 1 Then
                 Dim NewName As String = ""
                 Dim Iteration As Integer = 1
-                For Iteration = 1 To Convert.ToInt32(nup_count.Value)
+                For Iteration = 1 To nup_count.Value
                     ' Copies are named with a space and their number, so "Goblin" with a count of
                     ' 3 gives "Goblin 1" to "Goblin 3".
                     NewName = txt_Name.Text & " " & Iteration
                     If cb_randomhp.Checked Then
-                        HP = DoRandomHP(Convert.ToInt32(nup_hpmax.Value))
+                        HP = DoRandomHP(nup_hpmax.Value)
                     Else
-                        HP = Convert.ToInt32(nup_hpmax.Value)
+                        HP = nup_hpmax.Value
                     End If
                     If cb_randominit.Checked Then
                         ' When randomised, nup_init is treated as a modifier and a new roll is
                         ' added to it for each copy.
                         Init = d20() + nup_init.Value
                     Else
-                        Init = Convert.ToInt32(nup_init.Value)
+                        Init = nup_init.Value
                     End If
-                    AddCombatant(NewName, HP, HP, Convert.ToInt32(nup_ac.Value), Convert.ToInt32(nup_fort.Value), Convert.ToInt32(nup_ref.Value), Convert.ToInt32(nup_will.Value), Convert.ToInt32(nup_spot.Value), Convert.ToInt32(nup_listen.Value), Init, chk_PC.Checked, False, 0)
+                    AddCombatant(NewName, HP, HP, nup_ac.Value, nup_fort.Value, nup_ref.Value, nup_will.Value, nup_spot.Value, nup_listen.Value, Init, chk_PC.Checked, False, 0)
                 Next
             Else
                 If cb_randomhp.Checked Then
-                    HP = DoRandomHP(Convert.ToInt32(nup_hpmax.Value))
+                    HP = DoRandomHP(nup_hpmax.Value)
                 Else
-                    HP = Convert.ToInt32(nup_hpmax.Value)
+                    HP = nup_hpmax.Value
                 End If
                 If cb_randominit.Checked Then
                     Init = d20() + nup_init.Value
                 Else
-                    Init = Convert.ToInt32(nup_init.Value)
+                    Init = nup_init.Value
                 End If
-                AddCombatant(txt_Name.Text, HP, HP, Convert.ToInt32(nup_ac.Value), Convert.ToInt32(nup_fort.Value), Convert.ToInt32(nup_ref.Value), Convert.ToInt32(nup_will.Value), Convert.ToInt32(nup_spot.Value), Convert.ToInt32(nup_listen.Value), Init, chk_PC.Checked, False, 0)
+                AddCombatant(txt_Name.Text, HP, HP, nup_ac.Value, nup_fort.Value, nup_ref.Value, nup_will.Value, nup_spot.Value, nup_listen.Value, Init, chk_PC.Checked, False, 0)
             End If
             Main.refreshlist(True)
             Close()

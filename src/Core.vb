@@ -90,7 +90,7 @@ Module Core
         End Using
     End Sub
     Public Sub ImportFight(ByVal path As String)
-        Dim newCombatants As New Collection
+        Dim newCombatants As Collection
 
         Using myfilestream As New FileStream(path, FileMode.Open)
             Dim mybinaryformatter As New BinaryFormatter()

@@ -22,7 +22,7 @@ Public Class Main
     ''' </summary>
     Private Sub StoreColours()
         ColourList.Clear()
-        Dim curitem As New ListViewItem
+        Dim curitem As ListViewItem
         Dim storageitem As combatitem
         For Each curitem In lst_Combatants.Items
             storageitem = New Main.combatitem
@@ -42,7 +42,7 @@ Public Class Main
     ''' </summary>
     Public Sub refreshlist(Optional ByVal restore As Boolean = False)
         lst_Combatants.Items.Clear()        ' Simple enough refresh clear...
-        Dim cur As New Combatant
+        Dim cur As Combatant
         Dim newlvi As ListViewItem
         For Each cur In Combatants
             newlvi = New ListViewItem(cur.myName)
@@ -96,10 +96,9 @@ Public Class Main
 
         ' Reset colours
         If restore Then
-            Dim Storageitem As New combatitem
-            Dim CurItem As New ListViewItem
-            For Each thing In ColourList
-                Storageitem = thing
+            Dim Storageitem As combatitem
+            Dim CurItem As ListViewItem
+            For Each Storageitem In ColourList
                 ' Matches by text, so every row with a stored name gets that colour back.
                 For Each CurItem In lst_Combatants.Items
                     If Storageitem.name = CurItem.Text Then
@@ -135,7 +134,7 @@ Public Class Main
         cb_DC.SelectedIndex = 6
     End Sub
     Private Sub btn_Next_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Next.Click
-        Dim cur As New ListViewItem
+        Dim cur As ListViewItem
         For Each cur In lst_Combatants.Items                    ' Erase any existing highlighting
             cur.BackColor = Color.White
         Next
@@ -198,7 +197,7 @@ Public Class Main
         SaveFight(My.Application.Info.DirectoryPath & "\autosave.twf")
     End Sub
     Private Sub btn_Start_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Start.Click
-        Dim person As New Combatant
+        Dim person As Combatant
         lst_Combatants.Sort()
         ' Cleared first, so a value left from an earlier fight can't exceed every combatant's.
         CurrentInitiative = LOWEST_INITIATIVE
@@ -213,7 +212,7 @@ Public Class Main
         lbl_Round.Text = Rounds
 
         ' Clear highlighting
-        Dim cur As New ListViewItem
+        Dim cur As ListViewItem
         For Each cur In lst_Combatants.Items
             cur.BackColor = Color.White
         Next
@@ -226,7 +225,7 @@ Public Class Main
     End Sub
     Private Sub btn_Kill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Kill.Click
         If CheckSelected() Then
-            Dim cur As New ListViewItem
+            Dim cur As ListViewItem
             For Each cur In lst_Combatants.SelectedItems
                 If cur.ForeColor <> Color.Black Then
                     cur.ForeColor = Color.Gray
@@ -275,9 +274,7 @@ Public Class Main
     End Sub
 
     Private Sub btn_Restore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Restore.Click
-        Dim openingresult As New DialogResult
-        openingresult = ofd.ShowDialog()
-        Select Case openingresult
+        Select Case ofd.ShowDialog()
             Case Windows.Forms.DialogResult.OK
                 LoadFight(ofd.FileName)
                 refreshlist()
@@ -299,9 +296,7 @@ Public Class Main
     End Sub
 
     Private Sub btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Save.Click
-        Dim openingresult As New DialogResult
-        openingresult = sfd.ShowDialog()
-        Select Case openingresult
+        Select Case sfd.ShowDialog()
             Case Windows.Forms.DialogResult.OK
                 SaveFight(sfd.FileName)
             Case Windows.Forms.DialogResult.Cancel
@@ -311,7 +306,7 @@ Public Class Main
 
     Private Sub btn_Res_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Res.Click
         If CheckSelected() Then
-            Dim cur As New ListViewItem
+            Dim cur As ListViewItem
             For Each cur In lst_Combatants.SelectedItems
                 If Combatants(cur.Text).isPC = True Then
                     cur.ForeColor = Color.Green
@@ -327,7 +322,7 @@ Public Class Main
 
     Private Sub btn_ImportPCs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ImportPCs.Click
         lst_Characters.Items.Clear()
-        Dim cur As New Combatant
+        Dim cur As Combatant
         Dim lvi As ListViewItem
         For Each cur In Combatants
             lvi = New ListViewItem(cur.myName)
@@ -354,7 +349,7 @@ Public Class Main
         Dim spot, listen, dc, result As Integer
         Dim output As String
         Dim individualbonuses As String()
-        Dim chartext As New ListViewItem
+        Dim chartext As ListViewItem
         For Each chartext In lst_Characters.Items
             spot = 0
             listen = 0
@@ -405,9 +400,7 @@ Public Class Main
     End Sub
 
     Private Sub btn_ImportPCG_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ImportPCG.Click
-        Dim openingresult As New DialogResult
-        openingresult = ofd_pcg.ShowDialog
-        Select Case openingresult
+        Select Case ofd_pcg.ShowDialog()
             Case Windows.Forms.DialogResult.OK
                 Dim lvi As New ListViewItem
                 Dim Listenrank, Listenstat, spotrank, spotstat As Integer
@@ -435,9 +428,7 @@ Public Class Main
     End Sub
 
     Private Sub btn_Import_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Import.Click
-        Dim openingresult As New DialogResult
-        openingresult = ofd.ShowDialog()
-        Select Case openingresult
+        Select Case ofd.ShowDialog()
             Case Windows.Forms.DialogResult.OK
                 ' Unlike loading, this leaves Rounds and CurrentInitiative as they were.
                 ImportFight(ofd.FileName)

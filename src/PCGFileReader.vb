@@ -20,7 +20,7 @@ Public Class PCGFileReader
         Dim objStreamReader As New StreamReader(Filename, True)
 
         myPCGFilename = Filename
-        myPCGFile = objStreamReader.ReadToEnd.ToString
+        myPCGFile = objStreamReader.ReadToEnd
         objStreamReader.Close()
         objStreamReader = Nothing
 

@@ -23,7 +23,7 @@ Public Class ValueModifier
                 'Find new highest
                 Main.HighestInitiative = 0
 
-                Dim myCombatant As New Combatant
+                Dim myCombatant As Combatant
 
                 ' Rescanned from zero so lowering the top initiative lowers the highest too.
                 For Each myCombatant In Core.Combatants
